@@ -1,0 +1,80 @@
+Public Class Drawing
+    Private Chara As Character
+    Private map_state(,), monster_p(,) As Integer
+    Private mTime, dddd As Integer
+    Private map As Map
+    Private monster As Monster
+    Private coef As Coefficient
+    ''' <summary>
+    ''' The character is kept by reference; Collide passes its reads and writes straight through
+    ''' here.
+    ''' </summary>
+    Public Property Chara_Info() As Character
+        Get
+            Return Chara
+        End Get
+        Set(ByVal Value As Character)
+            Chara = Value
+        End Set
+    End Property
+    ''' <summary>
+    ''' Times and Distance accept any value without checks.
+    ''' </summary>
+    Public Property Times() As Integer
+        Get
+            Return mTime
+        End Get
+        Set(ByVal Value As Integer)
+            mTime = Value
+        End Set
+    End Property
+    Public Property Distance() As Integer
+        Get
+            Return dddd
+        End Get
+        Set(ByVal Value As Integer)
+            dddd = Value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' As the default property, drawing(x, y) on an instance resolves here. x is the first array
+    ''' dimension; indices outside the bounds throw IndexOutOfRangeException.
+    ''' </summary>
+    Default Public Property Map_tip(ByVal x As Integer, ByVal y As Integer) As Integer
+        Get
+            Return map_state(x, y)
+        End Get
+        Set(ByVal Value As Integer)
+            map_state(x, y) = Value
+        End Set
+    End Property
+    ''' <summary>
+    ''' Not a default property, so it must be called by name; the same indexing rule applies.
+    ''' </summary>
+    Public Property Monster_Pos(ByVal x As Integer, ByVal y As Integer) As Integer
+        Get
+            Return monster_p(x, y)
+        End Get
+        Set(ByVal Value As Integer)
+            monster_p(x, y) = Value
+        End Set
+    End Property
+    Public Property Coefficients() As Coefficient
+        Get
+            Return coef
+        End Get
+        Set(ByVal Value As Coefficient)
+            coef = Value
+        End Set
+    End Property
+
+    Public Property map_info() As Map
+        Get
+            Return map
+        End Get
+        Set(ByVal Value As Map)
+            map = Value
+        End Set
+    End Property
+End Class
