@@ -5,6 +5,14 @@ Public Class Drawing
     Private map As Map
     Private monster As Monster
     Private coef As Coefficient
+    Public Sub New()
+        Chara = New Character
+        map = New Map
+        monster = New Monster
+        coef = New Coefficient
+        ReDim map_state(10, 10)
+        ReDim monster_p(10, 10)
+    End Sub
     ''' <summary>
     ''' The character is kept by reference; Collide passes its reads and writes straight through
     ''' here.
