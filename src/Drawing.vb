@@ -14,6 +14,32 @@ Public Class Drawing
         ReDim monster_p(10, 10)
     End Sub
     ''' <summary>
+    ''' Moves the course one tick, copies both grids for Collide and draws the 400x300 field:
+    ''' lane x is 40 pixels wide from x * 40, column 10 at the top and column 0 at the bottom.
+    ''' </summary>
+    Public Sub Drawings(ByVal g As Graphics)
+        Dim i, j As Integer
+        map.Map_Slide(Distance, Chara_Info)
+        monster.Monsters(Distance, Times, Chara_Info)
+        ' The last monster spawns at 9200.
+        If Distance >= 10000 Then
+            map.goal()
+        End If
+        For i = 0 To 10
+            For j = 0 To 10
+                Map_tip(i, j) = map.map_info(i, j)
+                Monster_Pos(i, j) = monster.Monster_Position(i, j)
+                If Map_tip(i, j) = 1 Then
+                    g.FillEllipse(Brushes.Gray, i * 40, (10 - j) * 27, 40, 27)
+                End If
+                If Monster_Pos(i, j) = 1 Then
+                    g.FillRectangle(Brushes.Red, i * 40, (10 - j) * 27, 40, 27)
+                End If
+            Next
+        Next
+        g.FillRectangle(Brushes.Yellow, Chara_Info.Position_X, 270 - Chara_Info.Position_H, 40, 27)
+    End Sub
+    ''' <summary>
     ''' The character is kept by reference; Collide passes its reads and writes straight through
     ''' here.
     ''' </summary>
