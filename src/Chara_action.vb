@@ -31,10 +31,10 @@ Public Class PAction1
             magic_counter(i) = 0
         Next
 
+        drawings = drawing
         drawings.Chara_Info.Defence_Now = drawings.Chara_Info.Defence + drawings.Coefficients.defence_c
         drawings.Chara_Info.Jump_now = drawings.Chara_Info.Jump * drawings.Coefficients.jamp_c
 
-        drawings = drawing
     End Sub
 
     Public Sub Timer1_Action(ByVal drawing As Drawing)

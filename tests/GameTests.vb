@@ -201,4 +201,14 @@ Public Class GameTests
         game.PAct1.Timer1_Action(game.drawings)
         Assert.Equal(100, game.Chara.HP)
     End Sub
+
+    <Fact>
+    Public Sub Hits_AfterARestartTheFirstTickUsesDefence()
+        game.drawings = New Drawing
+        game.drawings.Chara_Info = game.chara_status.Chara1_info
+        game.PAct1 = New PAction1(game.drawings, game.Bg_Img, game.chara_status)
+        game.drawings(4, 0) = 1
+        game.PAct1.Timer1_Action(game.drawings)
+        Assert.Equal(80, game.Chara.HP)
+    End Sub
 End Class
