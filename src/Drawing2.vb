@@ -44,7 +44,7 @@ Public Class bottun
         gg.FillRectangle(b, Me.rect)
     End Sub
     Public Function Click(ByVal xx As Integer, ByVal yy As Integer) As Boolean
-        If x = xx And y = yy Then
+        If xx >= x And xx < x + 30 And yy >= y And yy < y + 30 Then
             Return True
         Else
             Return False

@@ -211,4 +211,11 @@ Public Class GameTests
         game.PAct1.Timer1_Action(game.drawings)
         Assert.Equal(80, game.Chara.HP)
     End Sub
+
+    <Fact>
+    Public Sub Button_AClickAnywhereInsideTheSquareCounts()
+        Dim b As New bottun(Graphics.FromImage(game.canvas), 40, 140, 1)
+        Assert.True(b.Click(55, 169))
+        Assert.False(b.Click(70, 150))
+    End Sub
 End Class
