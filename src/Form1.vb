@@ -69,6 +69,11 @@ Public Class Form1
 
         End If
 
+        '時間切れ判定
+        If time_value <= 0 Then
+            Timer1.Enabled = False
+        End If
+
         'hp判定
         If drawings.Chara_Info.HP > 0 Then
             HP.Text = CStr(drawings.Chara_Info.HP)
