@@ -1,7 +1,7 @@
 Public Class Drawing
     Private Chara As Character
     Private map_state(,), monster_p(,) As Integer
-    Private mTime, dddd As Integer
+    Private mTime, mDistance As Integer
     Private map As Map
     Private monster As Monster
     Private coef As Coefficient
@@ -64,10 +64,10 @@ Public Class Drawing
     End Property
     Public Property Distance() As Integer
         Get
-            Return dddd
+            Return mDistance
         End Get
         Set(ByVal Value As Integer)
-            dddd = Value
+            mDistance = Value
         End Set
     End Property
 
