@@ -18,7 +18,7 @@ Public Class bottun
 
     Private gg As Graphics
     Private rect As Rectangle
-    Private [x] As Integer
+    Private x As Integer
     Private y As Integer
     Private bottun_type As Integer
     ''' <summary>
