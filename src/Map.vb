@@ -52,12 +52,10 @@ Public Class Map
         Map_Unfixed_Stone(dist, charas)
     End Sub
     Public Function Map_Unfixed_Stone(ByVal dist As Integer, ByVal charas As Character) As Integer
-        Dim chara As New Character
         Dim i, f, g As Integer
-        chara = charas
         ' X in 0..360 gives lanes 0..9. g lies two lanes to a random side and is flipped near
         ' the edges, so it stays within 0..9.
-        f = chara.Position_X \ 40
+        f = charas.Position_X \ 40
         Dim r As New System.Random()
         i = r.Next(2)
         If i = 0 Then
