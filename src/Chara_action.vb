@@ -19,7 +19,7 @@ Public Class PAction1
     ''' </summary>
     Private magic_counter(2) As Integer
     Private pause_OK As Boolean = False
-    Private time_OK As Integer
+    Private time_OK As Boolean
 
     Private cha_status As Character_Status
 
@@ -244,9 +244,6 @@ Public Class PAction1
     Public Sub bg_image()
         bg_img.image_setting(1)
     End Sub
-    ''' <summary>
-    ''' The Boolean is stored in an Integer field. VB converts True to -1 and back on read.
-    ''' </summary>
     Public Property time_Act() As Boolean
         Get
             Return time_OK
@@ -263,7 +260,7 @@ End Class
 Public Class PAction2
     Private drawings As New Drawing
     Private bg_img As Bg_image
-    Private time_Ok As Integer
+    Private time_Ok As Boolean
     Private cha_status As Character_Status
 
     Public Sub New(ByVal drawing As Drawing, ByVal bg_imgs As Bg_image, ByVal chara_s As Character_Status)
