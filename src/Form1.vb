@@ -80,7 +80,7 @@ Public Class Form1
         Else
             ' At zero or below the timer stops and the label shows 0 rather than a negative value.
             Timer1.Enabled = False
-            HP.Text = CStr(0)
+            HP.Text = "0"
         End If
 
         Speed_L.Text = CStr(drawings.Chara_Info.Speed) '速度
